@@ -61,7 +61,7 @@ Friend Class frm标准船体
         num耐久.Value = t.耐久
         For j As Integer = 0 To 6
             Dim chk As CheckBox = Me.tab0.Controls("chk" & CStr(j))
-            chk.Checked = t.聚合(j)
+            chk.Checked = t.产地(j)
         Next j
         If i扩展.自定义内景图 Then
             cbo内景图.Value = t.自定义内景图
@@ -197,8 +197,8 @@ Friend Class frm标准船体
                         ' The region index comes from the control name after "chk", and the list
                         ' column is 6 plus that index.
                         Dim j As Integer = sender.Name.Substring(3)
-                        .聚合(j) = sender.Checked
-                        it.SubItems(6 + j).Text = Bool(.聚合(j), "○", "")
+                        .产地(j) = sender.Checked
+                        it.SubItems(6 + j).Text = Bool(.产地(j), , )
                     End With
                 End If
             Next it

@@ -170,7 +170,7 @@ Class c扩展
 			Next
 		End Set
 	End Property
-	Public Property 射程(ByVal n As Integer) As Integer
+	Default Public Property 射程(ByVal n As Integer) As Integer
 		Get
 			' n is a value from 射程Type. The range is the four bytes right after the &HB8 marker.
 			Return mBinary.ReadInt(n - &H400A00 + 1)

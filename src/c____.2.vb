@@ -83,7 +83,7 @@ Class c标准船体
 			mBinary.WriteUShort(add0 + 50, Value)
 		End Set
 	End Property
-	Public Property 产地(ByVal n As Integer) As Boolean
+	Default Public Property 产地(ByVal n As Integer) As Boolean
 		Get
 			Dim b As Byte = mBinary.ReadByte(add0 + 52)
 			Return Bit(b, n)

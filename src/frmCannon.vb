@@ -45,7 +45,7 @@ Friend Class frmCannon
     End Sub
     Sub ReadItem() '資料傳遞
         With iCannon(slvi)
-            pic.Image = 大炮(.id)
+            pic.Image = cBitmap.大炮(.id)
             txt0.Text = .名称
             num0.Value = .威力
             num1.Value = .价格
@@ -108,7 +108,7 @@ Friend Class frmCannon
             ' Order must match list sub-items 1 to 4; sub-item 0 is left unchanged.
             t = {.名称, .威力, .价格, 射程(.射程)}
         End With
-        With frmMain.lvw.FocusedItem
+        With frmLvw.lvw.FocusedItem
             For v As Integer = 0 To t.Length - 1
                 .SubItems(v + 1).Text = t(v)
             Next

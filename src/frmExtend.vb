@@ -116,7 +116,7 @@ Friend Class frm扩展
                     For i = 2 To 5
                         num = TryCast(Me.grp大炮射程.Controls("num射程" & CStr(i)), NumericUpDownEx)
                         num.Enabled = True
-                        .Item(.射程Type(i)) = CInt(num.Value)
+                        .射程(.射程Type(i)) = CInt(num.Value)
                     Next
                     射程Type = .射程Type
                     For i = 0 To UBound(m大炮.i大炮)

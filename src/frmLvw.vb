@@ -233,9 +233,9 @@ Partial Friend Class frmLvw
                             display(i) = New ListViewItem( _
                                                          {i, 标准船体(i), 船体规格(current.规格), _
                                                           current.发展要求 * 10, current.成本, current.耐久, _
-                                                         Bool(current.emp海, , ), Bool(current.emp岛, , ), Bool(current.emp火地, , ), _
-                                                         Bool(current.emp旧大陆, , ), Bool(current.emp圣哈, , ), Bool(current.emp美洲, , ), _
-                                                         Bool(current.emp特拉, , )})
+                                                         Bool(current.产地(0), , ), Bool(current.产地(1), , ), Bool(current.产地(2), , ), _
+                                                         Bool(current.产地(3), , ), Bool(current.产地(4), , ), Bool(current.产地(5), , ), _
+                                                         Bool(current.产地(6), , )})
                             ' Name stores the record index as text, separate from the row's
                             ' position.
                             display(i).Name = i
@@ -402,19 +402,19 @@ Partial Friend Class frmLvw
                     Case "标准船体"
                         ' Addresses are shown in upper-case hex without a prefix, so 255 shows as
                         ' FF.
-                        .Text = i标准船体(selectedItem).addr0.ToString("X")
+                        .Text = i标准船体(selectedItem).addr0(selectedItem).ToString("X")
                     Case "内置舰船"
-                        .Text = i内置舰船(selectedItem).addr.ToString("X")
+                        .Text = i内置舰船(selectedItem).addr(selectedItem).ToString("X")
                     Case "大炮"
-                        .Text = i大炮(selectedItem).addr0.ToString("X")
+                        .Text = i大炮(selectedItem).addr0(selectedItem).ToString("X")
                     Case "船舱"
-                        .Text = i船舱(selectedItem).addr.ToString("X")
+                        .Text = i船舱(selectedItem).addr(selectedItem).ToString("X")
                     Case "船体规格"
                         ' A hull class spans three addresses, shown comma-separated in addr0,
                         ' addr1, addr2 order.
-                        .Text = i船体规格(selectedItem).addr0.ToString("X") & "," & i船体规格(selectedItem).addr1.ToString("X") & "," & i船体规格(selectedItem).addr2.ToString("X")
+                        .Text = i船体规格(selectedItem).addr0(selectedItem).ToString("X") & "," & i船体规格(selectedItem).addr1(selectedItem).ToString("X") & "," & i船体规格(selectedItem).addr2(selectedItem).ToString("X")
                     Case "炮台价格系数"
-                        .Text = i炮台价格系数(selectedItem).addr.ToString("X")
+                        .Text = i炮台价格系数(selectedItem).addr(selectedItem).ToString("X")
                 End Select
             End With
         End If

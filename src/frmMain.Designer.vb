@@ -27,7 +27,7 @@ Partial Class frmMain
         Me.mnuExit = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuHelp = New System.Windows.Forms.ToolStripMenuItem
         Me.mnuAbout = New System.Windows.Forms.ToolStripMenuItem
-        Me.tool = New System.Windows.Forms.ToolStrip
+        Me.tool = New DordaFen.myToolStrip
         Me.obj标准船体 = New System.Windows.Forms.ToolStripButton
         Me.obj内置舰船 = New System.Windows.Forms.ToolStripButton
         Me.obj大炮 = New System.Windows.Forms.ToolStripButton
@@ -256,7 +256,7 @@ Partial Class frmMain
     Friend WithEvents mnuExit As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents tool As System.Windows.Forms.ToolStrip
+    Friend WithEvents tool As DordaFen.myToolStrip
     Friend WithEvents obj标准船体 As System.Windows.Forms.ToolStripButton
     Friend WithEvents obj内置舰船 As System.Windows.Forms.ToolStripButton
     Friend WithEvents obj大炮 As System.Windows.Forms.ToolStripButton

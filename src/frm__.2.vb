@@ -31,7 +31,7 @@ Friend Class frm船舱
         ' row.
         Dim n As Integer = frmLvw.lvw.SelectedItem
         With i船舱(n)
-            pic.Image = 船舱(n)
+            pic.Image = cBitmap.船舱(n)
             txt.Text = .名称
             cbo对应职务.Value = 对应职务(n)
             chk.Checked = 可进驻(n)

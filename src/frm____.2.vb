@@ -6,7 +6,11 @@ Partial Friend Class frm内置舰船
     ''' focused ship. The second pass writes the slot into every selected ship and refreshes that
     ''' ship's row.
     ''' </summary>
-    Private Sub pic_DragDrop(ByVal sender As PictureBoxEx, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub pic_DragDrop(ByVal sender As PictureBoxEx, ByVal e As System.Windows.Forms.DragEventArgs) Handles _
+        pic舱室0.DragDrop, pic舱室1.DragDrop, pic舱室2.DragDrop, pic舱室3.DragDrop, pic舱室4.DragDrop, pic舱室5.DragDrop, pic舱室6.DragDrop, pic舱室7.DragDrop, _
+        pic舱室8.DragDrop, pic舱室9.DragDrop, pic舱室10.DragDrop, pic舱室11.DragDrop, pic舱室12.DragDrop, pic舱室13.DragDrop, pic舱室14.DragDrop, pic舱室15.DragDrop, _
+        pic舱室16.DragDrop, pic舱室17.DragDrop, pic舱室18.DragDrop, pic舱室19.DragDrop, pic舱室20.DragDrop, pic舱室21.DragDrop, pic舱室22.DragDrop, pic舱室23.DragDrop, _
+        pic舱室24.DragDrop, pic舱室25.DragDrop, pic舱室26.DragDrop, pic舱室27.DragDrop, pic舱室28.DragDrop, pic舱室29.DragDrop, pic舱室30.DragDrop
 
         '舱室
 
@@ -431,7 +435,7 @@ Partial Friend Class frm内置舰船
     Private Sub chk_MouseEnter(ByVal sender As CheckBoxEx, ByVal e As System.EventArgs) Handles _
         chk上帆0.MouseEnter, chk上帆1.MouseEnter, chk上帆2.MouseEnter, chk斜帆0.MouseEnter, chk斜帆1.MouseEnter, _
         chk斜帆2.MouseEnter, chk装备0.MouseEnter, chk装备1.MouseEnter, chk装备2.MouseEnter, chk装备3.MouseEnter, _
-        chk装备4.MouseEnter, chk装备5.MouseEnter, chk装备8.MouseEnter
+        chk装备4.MouseEnter, chk装备5.MouseEnter, chk装备6.MouseEnter, chk装备7.MouseEnter, chk装备8.MouseEnter
         ' No tooltip is shown until exe is set.
         If exe Is Nothing Then Exit Sub
         Dim i As Integer
@@ -447,7 +451,7 @@ Partial Friend Class frm内置舰船
     Private Sub chk_MouseLeave(ByVal sender As CheckBoxEx, ByVal e As System.EventArgs) Handles _
       chk上帆0.MouseLeave, chk上帆1.MouseLeave, chk上帆2.MouseLeave, chk斜帆0.MouseLeave, chk斜帆1.MouseLeave, _
       chk斜帆2.MouseLeave, chk装备0.MouseLeave, chk装备1.MouseLeave, chk装备2.MouseLeave, chk装备3.MouseLeave, _
-      chk装备4.MouseLeave, chk装备5.MouseLeave, chk装备7.MouseLeave, chk装备8.MouseLeave
+      chk装备4.MouseLeave, chk装备5.MouseLeave, chk装备6.MouseLeave, chk装备7.MouseLeave, chk装备8.MouseLeave
         tip.Hide(sender)
     End Sub
 
@@ -455,7 +459,11 @@ Partial Friend Class frm内置舰船
     ''' <summary>
     ''' Shows the focused ship's content of the hovered slot as a tooltip just below the picture.
     ''' </summary>
-    Private Sub pic_MouseEnter(ByVal sender As PictureBoxEx, ByVal e As System.EventArgs)
+    Private Sub pic_MouseEnter(ByVal sender As PictureBoxEx, ByVal e As System.EventArgs) Handles _
+        pic舱室0.MouseEnter, pic舱室1.MouseEnter, pic舱室2.MouseEnter, pic舱室3.MouseEnter, pic舱室4.MouseEnter, pic舱室5.MouseEnter, pic舱室6.MouseEnter, pic舱室7.MouseEnter, _
+        pic舱室8.MouseEnter, pic舱室9.MouseEnter, pic舱室10.MouseEnter, pic舱室11.MouseEnter, pic舱室12.MouseEnter, pic舱室13.MouseEnter, pic舱室14.MouseEnter, pic舱室15.MouseEnter, _
+        pic舱室16.MouseEnter, pic舱室17.MouseEnter, pic舱室18.MouseEnter, pic舱室19.MouseEnter, pic舱室20.MouseEnter, pic舱室21.MouseEnter, pic舱室22.MouseEnter, pic舱室23.MouseEnter, _
+        pic舱室24.MouseEnter, pic舱室25.MouseEnter, pic舱室26.MouseEnter, pic舱室27.MouseEnter, pic舱室28.MouseEnter, pic舱室29.MouseEnter, pic舱室30.MouseEnter
         If exe Is Nothing Then Exit Sub
         If sender.Name.StartsWith("pic舱室") Then
             Dim i As Integer = CInt(sender.Name.Substring(5))
@@ -473,8 +481,22 @@ Partial Friend Class frm内置舰船
             tip.Show(s, sender, New System.Drawing.Point(0, sender.Height))
         End If
     End Sub
-    Private Sub pic_MouseLeave(ByVal sender As PictureBoxEx, ByVal e As System.EventArgs)
+    Private Sub pic_MouseLeave(ByVal sender As PictureBoxEx, ByVal e As System.EventArgs) Handles _
+        pic舱室0.MouseLeave, pic舱室1.MouseLeave, pic舱室2.MouseLeave, pic舱室3.MouseLeave, pic舱室4.MouseLeave, pic舱室5.MouseLeave, pic舱室6.MouseLeave, pic舱室7.MouseLeave, _
+        pic舱室8.MouseLeave, pic舱室9.MouseLeave, pic舱室10.MouseLeave, pic舱室11.MouseLeave, pic舱室12.MouseLeave, pic舱室13.MouseLeave, pic舱室14.MouseLeave, pic舱室15.MouseLeave, _
+        pic舱室16.MouseLeave, pic舱室17.MouseLeave, pic舱室18.MouseLeave, pic舱室19.MouseLeave, pic舱室20.MouseLeave, pic舱室21.MouseLeave, pic舱室22.MouseLeave, pic舱室23.MouseLeave, _
+        pic舱室24.MouseLeave, pic舱室25.MouseLeave, pic舱室26.MouseLeave, pic舱室27.MouseLeave, pic舱室28.MouseLeave, pic舱室29.MouseLeave, pic舱室30.MouseLeave
         tip.Hide(sender)
+    End Sub
+    ''' <summary>
+    ''' Allows a cabin dragged from ip onto a slot; pic_DragDrop then judges it.
+    ''' </summary>
+    Private Sub pic_DragEnter(ByVal sender As PictureBoxEx, ByVal e As System.Windows.Forms.DragEventArgs) Handles _
+        pic舱室0.DragEnter, pic舱室1.DragEnter, pic舱室2.DragEnter, pic舱室3.DragEnter, pic舱室4.DragEnter, pic舱室5.DragEnter, pic舱室6.DragEnter, pic舱室7.DragEnter, _
+        pic舱室8.DragEnter, pic舱室9.DragEnter, pic舱室10.DragEnter, pic舱室11.DragEnter, pic舱室12.DragEnter, pic舱室13.DragEnter, pic舱室14.DragEnter, pic舱室15.DragEnter, _
+        pic舱室16.DragEnter, pic舱室17.DragEnter, pic舱室18.DragEnter, pic舱室19.DragEnter, pic舱室20.DragEnter, pic舱室21.DragEnter, pic舱室22.DragEnter, pic舱室23.DragEnter, _
+        pic舱室24.DragEnter, pic舱室25.DragEnter, pic舱室26.DragEnter, pic舱室27.DragEnter, pic舱室28.DragEnter, pic舱室29.DragEnter, pic舱室30.DragEnter
+        If e.Data.GetDataPresent(GetType(Integer)) Then e.Effect = DragDropEffects.Copy
     End Sub
 
 End Class

@@ -1,5 +1,8 @@
 Public Class myToolStrip
     Inherits System.Windows.Forms.ToolStrip
+    Public Sub New()
+        MyBase.New()
+    End Sub
     Public Property SelectedIndex As Integer
         Get
             ' Index counts all items, not only buttons; -1 when none is checked.
