@@ -49,7 +49,7 @@ Partial Friend Class frmLvw
         Dim h As Integer
         Select Case SelectedObject
             Case "标准船体"
-                frm标准船体.Show()
+                ShowForm(frm标准船体)
                 h = 224
                 With split
                     ' This leaves exactly h pixels for Panel2; FixedPanel = Panel2 keeps that
@@ -60,7 +60,7 @@ Partial Friend Class frmLvw
                 frm内置舰船.Hide() : frm大炮.Hide() : frm船舱.Hide() : frm船体规格.Hide() : frm炮台价格系数.Hide()
             Case "内置舰船"
                 frm标准船体.Hide()
-                frm内置舰船.Show()
+                ShowForm(frm内置舰船)
                 h = 224
                 With split
                     .SplitterDistance = .Height - .SplitterWidth - h
@@ -68,7 +68,7 @@ Partial Friend Class frmLvw
                 frm大炮.Hide() : frm船舱.Hide() : frm船体规格.Hide() : frm炮台价格系数.Hide()
             Case "大炮"
                 frm标准船体.Hide() : frm内置舰船.Hide()
-                frm大炮.Show()
+                ShowForm(frm大炮)
                 h = frm大炮.PreferredSize.Height
                 With split
                     .SplitterDistance = .Height - .SplitterWidth - h
@@ -76,7 +76,7 @@ Partial Friend Class frmLvw
                 frm船舱.Hide() : frm船体规格.Hide() : frm炮台价格系数.Hide()
             Case "船舱"
                 frm标准船体.Hide() : frm内置舰船.Hide() : frm大炮.Hide()
-                frm船舱.Show()
+                ShowForm(frm船舱)
                 h = frm船舱.PreferredSize.Height
                 With split
                     .SplitterDistance = .Height - .SplitterWidth - h
@@ -84,7 +84,7 @@ Partial Friend Class frmLvw
                 frm船体规格.Hide() : frm炮台价格系数.Hide()
             Case "船体规格"
                 frm标准船体.Hide() : frm内置舰船.Hide() : frm大炮.Hide() : frm船舱.Hide()
-                frm船体规格.Show()
+                ShowForm(frm船体规格)
                 h = frm船体规格.PreferredSize.Height
                 With split
                     .SplitterDistance = .Height - .SplitterWidth - h
@@ -92,7 +92,7 @@ Partial Friend Class frmLvw
                 frm炮台价格系数.Hide()
             Case "炮台价格系数"
                 frm标准船体.Hide() : frm内置舰船.Hide() : frm大炮.Hide() : frm船舱.Hide() : frm船体规格.Hide()
-                frm炮台价格系数.Show()
+                ShowForm(frm炮台价格系数)
                 h = frm炮台价格系数.PreferredSize.Height
                 With split
                     .SplitterDistance = .Height - .SplitterWidth - h

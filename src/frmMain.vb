@@ -106,13 +106,13 @@ Partial Friend Class frmMain
                 Case "标准船体", "内置舰船", "大炮", "船舱", "船体规格", "炮台价格系数"
                     frm扩展.Hide()
                     With frmLvw
-                        .Show()
+                        ShowForm(frmLvw)
                         .SetEdit()
                     End With
                 Case "扩展"
                     frmLvw.Hide()
                     With frm扩展
-                        .Show()
+                        ShowForm(frm扩展)
                         .GetInfo()
                     End With
             End Select

@@ -20,6 +20,14 @@ Friend Module myModule
     Friend slvi As Integer  'frmCannon 的当前大炮
     Friend rangefix As Boolean  '扩展射程类型
 
+    ''' <summary>
+    ''' Shows a form that its Load handler places inside another control. Under Mono such a form
+    ''' is left without a window after Show, so its handle is made here.
+    ''' </summary>
+    Public Sub ShowForm(ByVal frm As Form)
+        frm.Show()
+        If Not frm.IsHandleCreated Then frm.Handle.ToInt32()
+    End Sub
     Public Function Bit(ByVal value As Integer, ByVal n As Integer) As Boolean
         Return ((value >> n) And 1) = 1
     End Function
