@@ -66,7 +66,7 @@ Friend Class NumericUpDownEx
         ' divisor 100 becomes 1200. The reassignment fires this again, but the remainder is then
         ' 0.
         If Value Mod Me._divisor <> 0 Then
-            Value = Value \ Me._divisor * Me._divisor
+            Value = (Value \ Me._divisor) * Me._divisor
         End If
     End Sub
 

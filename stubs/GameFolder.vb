@@ -257,7 +257,7 @@ Public Module GameFolder
     ''' <summary>
     ''' A packed 8-bit DIB, a BMP without its file header: a block of colour n with a border.
     ''' </summary>
-    Private Function Pb(ByVal w As Integer, ByVal h As Integer, ByVal n As Integer) As Byte()
+    Public Function Pb(ByVal w As Integer, ByVal h As Integer, ByVal n As Integer) As Byte()
         Dim stride As Integer = ((w + 3) \ 4) * 4
         Dim b(40 + 16 + stride * h - 1) As Byte
         PutInt(b, 0, 40) : PutInt(b, 4, w) : PutInt(b, 8, h)
@@ -293,7 +293,7 @@ Public Module GameFolder
     ''' (stored length, unpacked length, offset), a zero terminator, then the data. Even entries are
     ''' stored compressed, odd ones as they are.
     ''' </summary>
-    Private Function LS(ByVal items As List(Of Byte())) As Byte()
+    Public Function LS(ByVal items As List(Of Byte())) As Byte()
         Dim dic(255) As Byte
         For i As Integer = 0 To 255
             dic(i) = CByte((i * 167 + 13) Mod 256)
