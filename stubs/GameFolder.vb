@@ -168,7 +168,7 @@ Public Module GameFolder
             exe(92468 + n - 9) = CByte(n Mod 4)
         Next
         exe(92427) = 8 : PutMov(92428 + 8, 1)
-        Dim 水手() As Integer = {4, 6, 8, 10}, 耐久() As Integer = {20, 40, 60, 80}, 减值() As Integer = {0, 5, 10, 15}
+        Dim 水手() As Integer = {4, 6, 8, 10}, 耐久() As Integer = {5, 10, 15, 20}, 减值() As Integer = {0, 5, 10, 15}
         For i As Integer = 0 To 3
             PutInt(&H143A08 + 4 * i, 水手(i))
             PutInt(&H175648 + 4 * i, 耐久(i))
@@ -203,7 +203,7 @@ Public Module GameFolder
         exe(910520) = 2 : exe(910536) = 3  '首炮、尾炮的门数
         exe(&HDE493) = 12 : PutInt(&HDE497, 12)  '门数下限
         exe(&HDE49F) = 96 : PutInt(&HDE4A1, 96)  '门数上限
-        exe(&H314A3) = 3 : exe(&H314B0) = 4 : exe(&H31503) = 6  '水兵室、炮台、货舱上限
+        exe(&H314A3) = 4 : exe(&H314B0) = 4 : exe(&H31503) = 6  '水兵室、炮台、货舱上限
         ' Every switch of c扩展 in its off state; the patches that only report support are present.
         PutHex(&HED509, "74 37 8B 4C 24 10 B2 01 D2 E2 84 50 3C 74 2A 8B 54 24 14 33 C9 66 8B 48 3A 3B CA 7F 1C 8B 4C 24 20 83 F9 04 74 09 33 D2 8A 50 0C 3B D1 75 0A 8D 47 64 43 89 45 00 83 C5 04 83 C6 40 47 81 FE C0 09 00 00 7C B0 5F 5E 8B C3 5D 5B 83 C4 08 C2 08 00 90 90 90 90 90 90 CC CC")
         PutHex(&HD9488, "46 83 C7 64 81 FE C2 00 00 00 7C E1 5F 8B C5 5E 5D 5B C2 08 00 90 90 90 CC CC CC CC CC CC CC CC CC CC CC CC CC CC CC CC")
@@ -225,7 +225,7 @@ Public Module GameFolder
     End Function
 
     ''' <summary>
-    ''' The cabin code of slot k of ship s, within the editor's limits: at most 3 水兵室, 4 炮台 and
+    ''' The cabin code of slot k of ship s, within the editor's limits: at most 2 水兵室, 4 炮台 and
     ''' 6 货舱, one 粮舱 or more, and each special shell once. 23 is an empty slot.
     ''' </summary>
     Private Function 舱室(ByVal s As Integer, ByVal k As Integer) As Byte
