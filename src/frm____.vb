@@ -140,6 +140,9 @@ Partial Friend Class frm内置舰船
         Return 默认内景图(船体)
     End Function
 
+    ' The columns that SetItem below refreshes.
+    Private ReadOnly 列() As Integer = {2, 4, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20}
+
     ''' <summary>
     ''' Recomputes the columns of a row that the hull, cannon, sails and equipment move, with the
     ''' functions that frmLvw.SetItem uses.
@@ -207,7 +210,7 @@ Partial Friend Class frm内置舰船
                 End With
                 SetItem(it)
             Next
-            frmLvw.lvw.AutoResizeColumn(2, 4, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20)
+            frmLvw.lvw.AutoResizeColumn(列)
         End If
     End Sub
 
@@ -230,7 +233,7 @@ Partial Friend Class frm内置舰船
                 End With
                 SetItem(it)
             Next
-            frmLvw.lvw.AutoResizeColumn(2, 4, 9, 10, 11, 12, 13, 14, 15, 16, 17, 18, 19, 20)
+            frmLvw.lvw.AutoResizeColumn(列)
         End If
     End Sub
 

@@ -6,7 +6,6 @@
 Friend Module Editor
     Friend Answers As New Queue(Of String)
     Friend Seen As New List(Of String)
-    Friend Folder As String
     Private WithEvents tmr As Timer
 
     ''' <summary>
@@ -14,9 +13,8 @@ Friend Module Editor
     ''' </summary>
     Function NewGame() As String
         Dim d As String = Path.Combine(Path.GetTempPath(), "dordafen-" & Guid.NewGuid.ToString("N"))
-        Folder = GameFolder.GameFolder.Write(Path.Combine(d, "DK4MOD"))
         myModule.ini = Path.Combine(d, "DordaFen.ini")
-        Return Folder
+        Return GameFolder.GameFolder.Write(Path.Combine(d, "DK4MOD"))
     End Function
 
     ''' <summary>
