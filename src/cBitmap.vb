@@ -117,13 +117,12 @@ Class cBitmap
         Select Case i
             Case 0 To DeckShip.itemcount - 1
                 Dim png() As Byte = DeckShip.item(i)
-                Dim b As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+                Using b As Bitmap = Bitmap.FromStream(New MemoryStream(png))
 
-                ' Crops a 536 by 360 area starting at (16, 48), so the source must reach at least
-                ' x 552 and y 408, or Clone throws.
-                b = b.Clone(New Rectangle(16, 48, 536, 360), Imaging.PixelFormat.Undefined)
-
-                Return b
+                    ' Crops a 536 by 360 area starting at (16, 48), so the source must reach at least
+                    ' x 552 and y 408, or Clone throws. The full source is released once cropped.
+                    Return b.Clone(New Rectangle(16, 48, 536, 360), Imaging.PixelFormat.Undefined)
+                End Using
 
             Case Else
                 Return Nothing

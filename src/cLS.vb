@@ -171,7 +171,7 @@ Class cLs
             ' distance past the start is clamped to the first byte.
             d(i) = d(Math.Max(i - x, 0))
             i += 1
-            If i >= UBound(d) Then Return d
+            If i > UBound(d) Then Return d
           Next
           l -= y
         End If

@@ -32,7 +32,10 @@ Friend Class NumericUpDownEx
                 MyBase.Text = 0
             End If
         End If
-        MyBase.ValidateEditText()
+        ' Typed text is committed only once it reaches Minimum and is a multiple of Divisor, so the
+        ' first digits of a longer number are not clamped or rounded away while it is typed. The
+        ' divisor is still 0 when the base constructor sets the first text.
+        If IsNumeric(MyBase.Text) AndAlso CDec(MyBase.Text) >= MyBase.Minimum AndAlso Me._divisor > 0 AndAlso CDec(MyBase.Text) Mod Me._divisor = 0 Then MyBase.ValidateEditText()
     End Sub
 
     <DefaultValue(1)> Public Property Divisor() As Integer
@@ -102,7 +105,7 @@ Friend Class PictureBoxEx
             MyBase.OnPaint(pe)
         Else
             If MyBase.Image IsNot Nothing Then
-                pe.Graphics.DrawImage(MyBase.Image, pe.ClipRectangle, 0, 0, MyBase.Image.Width, MyBase.Image.Height, GraphicsUnit.Pixel, mBitmap.GrayScale)
+                pe.Graphics.DrawImage(MyBase.Image, MyBase.ClientRectangle, 0, 0, MyBase.Image.Width, MyBase.Image.Height, GraphicsUnit.Pixel, mBitmap.GrayScale)
             End If
         End If
     End Sub
@@ -124,9 +127,11 @@ End Class
         If e.State And DrawItemState.Selected Then
             Dim Brush As New SolidBrush(Color.FromArgb(41, 57, 85))
             e.Graphics.FillRectangle(Brush, r)
+            Brush.Dispose()
             e.Graphics.DrawString(MyBase.TabPages(e.Index).Text, Me.Font, Brushes.White, r, StringF)
         Else
             e.Graphics.DrawString(MyBase.TabPages(e.Index).Text, Me.Font, Brushes.Black, r, StringF)
         End If
+        StringF.Dispose()
     End Sub
 End Class

@@ -317,18 +317,17 @@ Partial Friend Class frmMain
     Private Sub btn_ButtonClick(ByVal sender As System.Windows.Forms.ToolStripSplitButton, ByVal e As System.EventArgs) Handles btnSave.ButtonClick
 
         If sender Is btnSave Then
-            ' Only the first process whose name matches the exe is checked. It blocks the save
-            ' only when its full path is the same file, so a running exe of the same name
-            ' elsewhere does not.
+            ' Every process whose name matches the exe is checked. One blocks the save only when
+            ' its full path is the same file, so a running exe of the same name elsewhere does not.
             Dim ps As Diagnostics.Process() = Process.GetProcessesByName(Path.GetFileNameWithoutExtension(GamePath))
-            If ps.Length > 0 Then
-                If String.Equals(ps(0).MainModule.FileName, GamePath, StringComparison.OrdinalIgnoreCase) Then
+            For Each p As Diagnostics.Process In ps
+                If String.Equals(p.MainModule.FileName, GamePath, StringComparison.OrdinalIgnoreCase) Then
                     Dim str As String = GamePath & "正在运行中，" & vbCrLf
                     str &= "保存前请先退出游戏。" & vbCrLf
                     MsgBox(str, MsgBoxStyle.Exclamation, Me.Text)
                     Exit Sub
                 End If
-            End If
+            Next
             Dim ori() As Byte = File.ReadAllBytes(GamePath)
             ' The buffer is compared with the file as it is now on disk, so a save with no edits
             ' writes nothing.

@@ -151,6 +151,7 @@ Friend Class ImageComboBox
                 If e.State And DrawItemState.Selected Then  'draw selected
                     Dim lBrush As New Drawing2D.LinearGradientBrush(e.Bounds, Color.Yellow, Color.Red, Drawing2D.LinearGradientMode.BackwardDiagonal)
                     e.Graphics.FillRectangle(lBrush, e.Bounds)
+                    lBrush.Dispose()
                     e.DrawFocusRectangle()
                 Else
                     e.DrawBackground()
@@ -168,6 +169,7 @@ Friend Class ImageComboBox
                         gpen = New Pen(SystemColors.Control)
                     End If
                     e.Graphics.DrawRectangle(gpen, e.Bounds.X + 1, e.Bounds.Y + 1, _ImageHeight - 1, _ImageHeight - 1)
+                    gpen.Dispose()
                 Else
                     If MyBase.Enabled Then
                         e.Graphics.DrawImage(img, imgRect)
@@ -178,9 +180,10 @@ Friend Class ImageComboBox
                     End If
                 End If
                 Dim newRect As New Rectangle(e.Bounds.X + _ImageHeight + 2, e.Bounds.Y + 1, e.Bounds.Width - _ImageHeight + 2, _ImageHeight)
-                Dim stringFormat As New StringFormat()
-                stringFormat.LineAlignment = StringAlignment.Center
-                e.Graphics.DrawString(imgItem.Text, e.Font, New SolidBrush(e.ForeColor), newRect, stringFormat)
+                Using stringFormat As New StringFormat(), brush As New SolidBrush(e.ForeColor)
+                    stringFormat.LineAlignment = StringAlignment.Center
+                    e.Graphics.DrawString(imgItem.Text, e.Font, brush, newRect, stringFormat)
+                End Using
         End Select
     End Sub
     Class ImageItem
@@ -244,6 +247,7 @@ Friend Class ItemPicker
                         If e.Item.Bounds.Contains(PointToClient(MousePosition)) AndAlso MouseButtons = Windows.Forms.MouseButtons.Left Then
                             Dim lBrush As New Drawing2D.LinearGradientBrush(e.Bounds, Color.Yellow, Color.Red, Drawing2D.LinearGradientMode.BackwardDiagonal)
                             e.Graphics.FillRectangle(lBrush, e.Bounds)
+                            lBrush.Dispose()
                         End If
                         e.DrawFocusRectangle()
                     End If
@@ -258,6 +262,7 @@ Friend Class ItemPicker
                             gpen = New Pen(SystemColors.Control)
                         End If
                         e.Graphics.DrawRectangle(gpen, e.Bounds.X + 1, e.Bounds.Y + 1, _ImageHeight - 1, _ImageHeight - 1)
+                        gpen.Dispose()
                     Else
                         If MyBase.Enabled Then
                             e.Graphics.DrawImage(img, imgRect)
@@ -266,9 +271,10 @@ Friend Class ItemPicker
                         End If
                     End If
                     Dim newRect As New Rectangle(e.Bounds.X + _ImageHeight + 2, e.Bounds.Y + 1, e.Bounds.Width - _ImageHeight + 2, _ImageHeight)
-                    Dim stringFormat As New StringFormat()
-                    stringFormat.LineAlignment = StringAlignment.Center
-                    e.Graphics.DrawString(imgItem.Text, MyBase.Font, New SolidBrush(MyBase.ForeColor), newRect, stringFormat)
+                    Using stringFormat As New StringFormat(), brush As New SolidBrush(MyBase.ForeColor)
+                        stringFormat.LineAlignment = StringAlignment.Center
+                        e.Graphics.DrawString(imgItem.Text, MyBase.Font, brush, newRect, stringFormat)
+                    End Using
             End Select
         End With
     End Sub

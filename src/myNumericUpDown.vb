@@ -11,9 +11,10 @@ Class myNumericUpDown
 
     Protected Overrides Sub OnTextBoxTextChanged(source As Object, e As EventArgs)
         MyBase.OnTextBoxTextChanged(source, e)
-        ' Commits typed text on every keystroke so that ValueChanged, the red colour and the
-        ' edited mark follow typing.
-        Me.ValidateEditText()
+        ' Commits typed text on each keystroke that gives a number at or above Minimum, so that
+        ' ValueChanged, the red colour and the edited mark follow typing, while a lone "-" or the
+        ' first digits of a longer number are left to be finished.
+        If IsNumeric(Me.Text) AndAlso CDec(Me.Text) >= Minimum Then Me.ValidateEditText()
     End Sub
 
     Protected Overrides Sub OnValueChanged(e As EventArgs)

@@ -320,8 +320,7 @@ Public Module GameFolder
     ''' <summary>
     ''' Codes read high bit first: k one bits, a zero, then k + 1 bits v give 2^(k+1) - 2 + v. Below
     ''' 256 a code is a dictionary index; 256 + d is a back reference d bytes back, followed by the
-    ''' code of its length less 3. References stop two bytes before the end, where the decoder
-    ''' returns early.
+    ''' code of its length less 3.
     ''' </summary>
     Private Function 压缩(ByVal src() As Byte, ByVal dic() As Byte) As Byte()
         Dim bits As New List(Of Boolean)
@@ -340,7 +339,7 @@ Public Module GameFolder
             Dim best As Integer = 0, dist As Integer = 0
             For d As Integer = 1 To Math.Min(i, 64)
                 Dim l As Integer = 0
-                Do While i + l < src.Length - 2 AndAlso src(i + l) = src(i + l - d)
+                Do While i + l < src.Length AndAlso src(i + l) = src(i + l - d)
                     l += 1
                 Loop
                 If l > best Then best = l : dist = d

@@ -69,6 +69,20 @@ Friend Module Editor
     End Sub
 
     ''' <summary>
+    ''' Types into a number box as a user does: the first key replaces what it shows, and each next
+    ''' key is added at the end.
+    ''' </summary>
+    Sub Type(ByVal c As NumericUpDown, ByVal keys As String)
+        c.Focus()
+        Pump()
+        Dim tb As TextBox = c.Controls.OfType(Of TextBox).First
+        For i As Integer = 0 To keys.Length - 1
+            tb.Text = If(i = 0, "", tb.Text) & keys(i)
+            Pump()
+        Next
+    End Sub
+
+    ''' <summary>
     ''' Drags the cabin code from the picker onto a slot of the 内置舰船 view (-1 for N/A).
     ''' </summary>
     Sub Drop(ByVal slot As Integer, ByVal code As Integer)

@@ -42,6 +42,9 @@ Public Class ViewTests
             Assert.Equal({"新船", "巨型", "1230", "4321", "500", "×", "○"}, {1, 2, 3, 4, 5, 7, 8}.Select(Function(c) Lvw.Items(CStr(i)).SubItems(c).Text))
         Next
         Assert.Equal("輕帆船", i标准船体(1).名称)
+        ' A typed number keeps its first digits, though they are not yet a multiple of 10.
+        Type(Forms.frm标准船体.num发展要求, "250")
+        Assert.Equal({25, 25}, {CInt(i标准船体(2).发展要求), CInt(i标准船体(3).发展要求)})
     End Sub
 
     <Fact>
@@ -191,6 +194,9 @@ Public Class MoreViewTests
         Edit(x.num自定义容量, 250)
         Assert.True(i扩展.支持自定义粮舱容量)
         Assert.Equal({250, 250, 2}, {i扩展.自定义粮舱容量, mBinary.ReadInt(&HA8464), CInt(mBinary.ReadByte(&H4E4F4))})
+        ' Typed, its first digit is below the minimum of 100.
+        Type(x.num自定义容量, "320")
+        Assert.Equal(320, i扩展.自定义粮舱容量)
         Edit(x.chk自定义容量, False)
         Assert.False(i扩展.支持自定义粮舱容量)
     End Sub
