@@ -1,4 +1,0 @@
-Partial Class frm内置舰船
-    Inherits System.Windows.Forms.Form
-
-End Class
