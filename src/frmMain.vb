@@ -209,16 +209,16 @@ Partial Friend Class frmMain
                 str &= strs(l_) & If(l_ < UBound(strs), vbTab, vbCrLf)
             Next
             For l As Integer = 0 To UBound(i内置舰船)
-                Dim 粮舱 As Integer = 0, 货舱 As Integer = 0, 水兵室 As Integer = 0, 首炮 As Integer = 0, 尾炮 As Integer = 0, 木材室 As Integer = 0, 医务室 As Integer = 0, 厨房 As Integer = 0, 娱乐室 As Integer = 0, 饲养室 As Integer = 0, 礼拜室 As Integer = 0, 参谋室 As Integer = 0, 主计室 As Integer = 0
+                Dim 水兵室 As Integer = 0, 炮台 As Integer = 0, 粮舱 As Integer = 0, 货舱 As Integer = 0, 船舱Ⅻ As Integer = 0, 木材室 As Integer = 0, 医务室 As Integer = 0, 厨房 As Integer = 0, 娱乐室 As Integer = 0, 饲养室 As Integer = 0, 礼拜室 As Integer = 0, 参谋室 As Integer = 0, 主计室 As Integer = 0
                 ' Each built-in ship has 31 cabin slots, 0 to 30. Only codes 7 to 11 and 13 to 20
                 ' are counted, and other codes are ignored.
                 For l_ As Integer = 0 To 30
                     Select Case i内置舰船(l).舱室(l_)
-                        Case 7 : 粮舱 += 1
-                        Case 8 : 货舱 += 1
-                        Case 9 : 水兵室 += 1
-                        Case 10 : 首炮 += 1
-                        Case 11 : 尾炮 += 1
+                        Case 7 : 水兵室 += 1
+                        Case 8 : 炮台 += 1
+                        Case 9 : 粮舱 += 1
+                        Case 10 : 货舱 += 1
+                        Case 11 : 船舱Ⅻ += 1
                         Case 13 : 木材室 += 1
                         Case 14 : 医务室 += 1
                         Case 15 : 厨房 += 1
@@ -230,7 +230,7 @@ Partial Friend Class frmMain
                     End Select
                 Next
                 With i内置舰船(l)
-                    Dim objs() As Object = {l, 内置舰船(l), 标准船体(.船体), 海员(.舰长, 0), 总价(.船体, .帆(0), .帆(1), .帆(2), .装备, .大炮, 货舱), 水兵室, 首炮, 粮舱, 货舱, 水手配备(.船体, 货舱, .首炮, .尾炮, 尾炮, .帆(0), .帆(1), .帆(2), .首帆, .尾帆, 粮舱), 炮台配备(.大炮, 货舱, .首炮, .尾炮), 帆(.帆(0)), 帆(.帆(1)), 帆(.帆(2)), Bool(.首帆, , ), Bool(.首炮, , ), Bool(.撞角, , ), Bool(.尾帆, , ), Bool(.尾炮, , ), Bool(.装甲Ⅰ, .装甲Ⅱ, True), 最大耐久(.船体, .装甲Ⅰ, .装甲Ⅱ), Bool(木材室 > 0, , ), Bool(医务室 > 0, , ), Bool(厨房 > 0, , ), Bool(娱乐室 > 0, , ), Bool(饲养室 > 0, , ), Bool(礼拜室 > 0, , ), Bool(参谋室 > 0, , ), Bool(主计室 > 0, , )}
+                    Dim objs() As Object = {l, 内置舰船(l), 标准船体(.船体), 海员(.舰长, 0), 总价(.船体, .帆(0), .帆(1), .帆(2), .装备, .大炮, 炮台), 粮舱, 货舱, 水兵室, 炮台, 水手配备(.船体, 炮台, .首炮, .尾炮, 船舱Ⅻ, .帆(0), .帆(1), .帆(2), .首帆, .尾帆, 水兵室), 炮台配备(.大炮, 炮台, .首炮, .尾炮), 帆(.帆(0)), 帆(.帆(1)), 帆(.帆(2)), Bool(.首帆, , ), Bool(.首炮, , ), Bool(.撞角, , ), Bool(.尾帆, , ), Bool(.尾炮, , ), Bool(.装甲Ⅰ, .装甲Ⅱ, True), 最大耐久(.船体, .装甲Ⅰ, .装甲Ⅱ), Bool(木材室 > 0, , ), Bool(医务室 > 0, , ), Bool(厨房 > 0, , ), Bool(娱乐室 > 0, , ), Bool(饲养室 > 0, , ), Bool(礼拜室 > 0, , ), Bool(参谋室 > 0, , ), Bool(主计室 > 0, , )}
                     For l_ As Integer = 0 To UBound(objs)
                         str &= objs(l_) & If(l_ < UBound(objs), vbTab, vbCrLf)
                     Next
