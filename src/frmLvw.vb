@@ -233,15 +233,14 @@ Partial Friend Class frmLvw
                             display(i) = New ListViewItem( _
                                                          {i, 标准船体(i), 船体规格(current.规格), _
                                                           current.发展要求 * 10, current.成本, current.耐久, _
-                                                         Bool(current.产地(0), , ), Bool(current.产地(1), , ), Bool(current.产地(2), , ), _
-                                                         Bool(current.产地(3), , ), Bool(current.产地(4), , ), Bool(current.产地(5), , ), _
-                                                         Bool(current.产地(6), , )})
+                                                         Bool(current.产地(0)), Bool(current.产地(1)), Bool(current.产地(2)), _
+                                                         Bool(current.产地(3)), Bool(current.产地(4)), Bool(current.产地(5)), _
+                                                         Bool(current.产地(6))})
                             ' Name stores the record index as text, separate from the row's
                             ' position.
                             display(i).Name = i
                         Next
                     Case "内置舰船"
-                        Dim broken As Boolean
                         ReDim display(UBound(i内置舰船))
                         For i = 0 To UBound(display)
                             Dim current As c内置舰船 = i内置舰船(i)
@@ -281,24 +280,13 @@ Partial Friend Class frmLvw
                                         船舱ⅩⅪ += 1
                                 End Select
                             Next
-                            Dim broken0 As Boolean
-                            If current.装甲Ⅰ Then
-                                broken0 = True
-                            Else : broken0 = False
-                            End If
-                            ' Both branches assign broken, so the value declared outside the loop
-                            ' never carries over from the previous ship.
-                            If current.装甲Ⅱ Then
-                                broken = True
-                            Else : broken = False
-                            End If
                             display(i) = New ListViewItem( _
                                          {i, 内置舰船(i), 标准船体(current.船体), 海员(current.舰长, 0), _
                                           总价(current.船体, current.帆(0), current.帆(1), current.帆(2), current.装备, current.大炮, 炮台), 粮舱, 货舱, 水兵室, 炮台, _
                                           水手配备(current.船体, 炮台, current.首炮, current.尾炮, 船舱Ⅻ, current.帆(0), current.帆(1), current.帆(2), current.首帆, current.尾帆, 水兵室), 炮台配备(current.大炮, 炮台, current.首炮, current.尾炮), 帆(current.帆(0)), 帆(current.帆(1)), 帆(current.帆(2)), _
-                                         Bool(current.首帆, , ), Bool(current.首炮, , ), Bool(current.撞角, , ), Bool(current.尾帆, , ), Bool(current.尾炮, , ), Bool(broken0, broken, True), 最大耐久(current.船体, broken0, broken), _
-                                         Bool(船舱ⅩⅣ > 0, , ), Bool(船舱ⅩⅤ > 0, , ), Bool(船舱ⅩⅥ > 0, , ), Bool(船舱ⅩⅦ > 0, , ), _
-                                         Bool(船舱ⅩⅧ > 0, , ), Bool(船舱ⅩⅨ > 0, , ), Bool(船舱ⅩⅩ > 0, , ), Bool(船舱ⅩⅪ > 0, , )})
+                                         Bool(current.首帆), Bool(current.首炮), Bool(current.撞角), Bool(current.尾帆), Bool(current.尾炮), Bool(current.装甲Ⅰ, current.装甲Ⅱ, True), 最大耐久(current.船体, current.装甲Ⅰ, current.装甲Ⅱ), _
+                                         Bool(船舱ⅩⅣ > 0), Bool(船舱ⅩⅤ > 0), Bool(船舱ⅩⅥ > 0), Bool(船舱ⅩⅦ > 0), _
+                                         Bool(船舱ⅩⅧ > 0), Bool(船舱ⅩⅨ > 0), Bool(船舱ⅩⅩ > 0), Bool(船舱ⅩⅪ > 0)})
                             display(i).Name = i
                         Next
                     Case "大炮"
@@ -319,7 +307,7 @@ Partial Friend Class frmLvw
                         For i = 0 To UBound(display)
                             Dim current As c船舱 = i船舱(i)
                             display(i) = New ListViewItem( _
-                                                         {i, 船舱(i), 职务(对应职务(i)), Bool(可进驻(i), , ), _
+                                                         {i, 船舱(i), 职务(对应职务(i)), Bool(可进驻(i)), _
                                                           技能(current.对应技能), If(current.对应技能 = 11, "", current.技能值要求)})
                             display(i).Name = i
                         Next

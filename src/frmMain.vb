@@ -194,7 +194,7 @@ Partial Friend Class frmMain
                 With i标准船体(l)
                     ' Stored values are scaled to display units. For example, a stored 发展要求 of 3
                     ' is exported as 30.
-                    Dim objs() As Object = {l, 标准船体(l), 船体规格(.规格), .发展要求 * 10, .成本, .耐久, Bool(i标准船体(l)(0), , ), Bool(i标准船体(l)(1), , ), Bool(i标准船体(l)(2), , ), Bool(i标准船体(l)(3), , ), Bool(i标准船体(l)(4), , ), Bool(i标准船体(l)(5), , ), Bool(i标准船体(l)(6), , )}
+                    Dim objs() As Object = {l, 标准船体(l), 船体规格(.规格), .发展要求 * 10, .成本, .耐久, Bool(i标准船体(l)(0)), Bool(i标准船体(l)(1)), Bool(i标准船体(l)(2)), Bool(i标准船体(l)(3)), Bool(i标准船体(l)(4)), Bool(i标准船体(l)(5)), Bool(i标准船体(l)(6))}
                     For l_ As Integer = 0 To UBound(objs)
                         str &= objs(l_) & If(l_ < UBound(objs), vbTab, vbCrLf)
                     Next
@@ -230,7 +230,7 @@ Partial Friend Class frmMain
                     End Select
                 Next
                 With i内置舰船(l)
-                    Dim objs() As Object = {l, 内置舰船(l), 标准船体(.船体), 海员(.舰长, 0), 总价(.船体, .帆(0), .帆(1), .帆(2), .装备, .大炮, 炮台), 粮舱, 货舱, 水兵室, 炮台, 水手配备(.船体, 炮台, .首炮, .尾炮, 船舱Ⅻ, .帆(0), .帆(1), .帆(2), .首帆, .尾帆, 水兵室), 炮台配备(.大炮, 炮台, .首炮, .尾炮), 帆(.帆(0)), 帆(.帆(1)), 帆(.帆(2)), Bool(.首帆, , ), Bool(.首炮, , ), Bool(.撞角, , ), Bool(.尾帆, , ), Bool(.尾炮, , ), Bool(.装甲Ⅰ, .装甲Ⅱ, True), 最大耐久(.船体, .装甲Ⅰ, .装甲Ⅱ), Bool(木材室 > 0, , ), Bool(医务室 > 0, , ), Bool(厨房 > 0, , ), Bool(娱乐室 > 0, , ), Bool(饲养室 > 0, , ), Bool(礼拜室 > 0, , ), Bool(参谋室 > 0, , ), Bool(主计室 > 0, , )}
+                    Dim objs() As Object = {l, 内置舰船(l), 标准船体(.船体), 海员(.舰长, 0), 总价(.船体, .帆(0), .帆(1), .帆(2), .装备, .大炮, 炮台), 粮舱, 货舱, 水兵室, 炮台, 水手配备(.船体, 炮台, .首炮, .尾炮, 船舱Ⅻ, .帆(0), .帆(1), .帆(2), .首帆, .尾帆, 水兵室), 炮台配备(.大炮, 炮台, .首炮, .尾炮), 帆(.帆(0)), 帆(.帆(1)), 帆(.帆(2)), Bool(.首帆), Bool(.首炮), Bool(.撞角), Bool(.尾帆), Bool(.尾炮), Bool(.装甲Ⅰ, .装甲Ⅱ, True), 最大耐久(.船体, .装甲Ⅰ, .装甲Ⅱ), Bool(木材室 > 0), Bool(医务室 > 0), Bool(厨房 > 0), Bool(娱乐室 > 0), Bool(饲养室 > 0), Bool(礼拜室 > 0), Bool(参谋室 > 0), Bool(主计室 > 0)}
                     For l_ As Integer = 0 To UBound(objs)
                         str &= objs(l_) & If(l_ < UBound(objs), vbTab, vbCrLf)
                     Next
@@ -261,7 +261,7 @@ Partial Friend Class frmMain
             For l As Integer = 0 To 22
                 With i船舱(l)
                     ' Skill code 11 leaves the requirement cell blank.
-                    Dim objs() As Object = {l, 船舱(l), 职务(CInt(对应职务(l))), Bool(可进驻(l), , ), 技能(.对应技能), If(.对应技能 = 11, "", .技能值要求)}
+                    Dim objs() As Object = {l, 船舱(l), 职务(CInt(对应职务(l))), Bool(可进驻(l)), 技能(.对应技能), If(.对应技能 = 11, "", .技能值要求)}
                     For l_ As Integer = 0 To UBound(objs)
                         str &= objs(l_) & If(l_ < UBound(objs), vbTab, vbCrLf)
                     Next

@@ -378,21 +378,21 @@ Partial Friend Class frm内置舰船
 
                             ' Columns 21 to 28 each show whether one ammunition type, in code
                             ' order 13 to 20, is present.
-                            it.SubItems(21).Text = Bool(iCnt实心弹角 > 0, False, False)
+                            it.SubItems(21).Text = Bool(iCnt实心弹角 > 0)
 
-                            it.SubItems(22).Text = Bool(iCnt散弹 > 0, False, False)
+                            it.SubItems(22).Text = Bool(iCnt散弹 > 0)
 
-                            it.SubItems(23).Text = Bool(iCntBrander > 0, False, False)
+                            it.SubItems(23).Text = Bool(iCntBrander > 0)
 
-                            it.SubItems(24).Text = Bool(iCnt霰弹 > 0, False, False)
+                            it.SubItems(24).Text = Bool(iCnt霰弹 > 0)
 
-                            it.SubItems(25).Text = Bool(iCnt臼炮 > 0, False, False)
+                            it.SubItems(25).Text = Bool(iCnt臼炮 > 0)
 
-                            it.SubItems(26).Text = Bool(iCnt迫击炮 > 0, False, False)
+                            it.SubItems(26).Text = Bool(iCnt迫击炮 > 0)
 
-                            it.SubItems(27).Text = Bool(iCnt双连炮 > 0, False, False)
+                            it.SubItems(27).Text = Bool(iCnt双连炮 > 0)
 
-                            it.SubItems(28).Text = Bool(iCnt链球 > 0, False, False)
+                            it.SubItems(28).Text = Bool(iCnt链球 > 0)
 
                         End If
 

@@ -168,11 +168,11 @@ Partial Friend Class frm内置舰船
             For j As Integer = 0 To 2
                 .SubItems(11 + j).Text = 帆(ci.帆(j))
             Next
-            .SubItems(14).Text = Bool(ci.首帆, , )
-            .SubItems(15).Text = Bool(ci.首炮, , )
-            .SubItems(16).Text = Bool(ci.撞角, , )
-            .SubItems(17).Text = Bool(ci.尾帆, , )
-            .SubItems(18).Text = Bool(ci.尾炮, , )
+            .SubItems(14).Text = Bool(ci.首帆)
+            .SubItems(15).Text = Bool(ci.首炮)
+            .SubItems(16).Text = Bool(ci.撞角)
+            .SubItems(17).Text = Bool(ci.尾帆)
+            .SubItems(18).Text = Bool(ci.尾炮)
             .SubItems(19).Text = Bool(ci.装甲Ⅰ, ci.装甲Ⅱ, True)
             .SubItems(20).Text = 最大耐久(ci.船体, ci.装甲Ⅰ, ci.装甲Ⅱ)
         End With

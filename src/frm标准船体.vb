@@ -198,7 +198,7 @@ Friend Class frm标准船体
                         ' column is 6 plus that index.
                         Dim j As Integer = sender.Name.Substring(3)
                         .产地(j) = sender.Checked
-                        it.SubItems(6 + j).Text = Bool(.产地(j), , )
+                        it.SubItems(6 + j).Text = Bool(.产地(j))
                     End With
                 End If
             Next it
