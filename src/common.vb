@@ -66,7 +66,7 @@ Friend Module m内置舰船
     Public Function 装备价格(ByVal i As Integer) As Integer
         ' Two-step read. The Int in the table at i*4 + 887724 is shifted by the same -4196864 used
         ' in 默认内景图 and 可进驻, plus 2, and the price is read there.
-        Return Mbinary.ReadInt(Mbinary.ReadInt(i * 4 + 887724) - 4196864 + 2)
+        Return mBinary.ReadInt(mBinary.ReadInt(i * 4 + 887724) - 4196864 + 2)
     End Function
     ''' <summary>
     ''' Produces "min/max". The maximum is built on the minimum, so 必要水手 must run first.
@@ -359,9 +359,9 @@ Friend Module m船舱
             Case 9 To 24
                 ' i from 9 to 24 picks a byte from a 16-entry table, and that byte selects a
                 ' 4-byte entry. Other i use a location given by the byte at 92427.
-                t = Mbinary.ReadInt(Mbinary.ReadByte(i - 9 + 92468, 0) * 4 + 92452) - 4196864
+                t = mBinary.ReadInt(mBinary.ReadByte(i - 9 + 92468, 0) * 4 + 92452) - 4196864
             Case Else
-                t = 92428 + Mbinary.ReadByte(92427, 0)
+                t = 92428 + mBinary.ReadByte(92427, 0)
         End Select
         ' True only when the byte at the resolved location is &HB8.
         If mBinary.ReadByte(t, 0) = &HB8 Then Return True
@@ -373,7 +373,7 @@ Friend Module m船舱
             Case 0 To 20
                 t = mBinary.ReadInt(i * 4 + 90852) - 4196864
             Case Else
-                t = 90745 + Mbinary.ReadByte(90744, 0)
+                t = 90745 + mBinary.ReadByte(90744, 0)
         End Select
         ' The Int right after an &HB8 byte is returned. Anything else gives 0.
         If mBinary.ReadByte(t, 0) = &HB8 Then Return mBinary.ReadInt(t + 1)

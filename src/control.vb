@@ -83,7 +83,7 @@ Friend Class PictureBoxEx
     ''' <summary>
     ''' PictureBox hides AllowDrop and TabIndex from the designer. These overrides show them again.
     ''' </summary>
-    <Browsable(True)> Public Overrides Property [AllowDrop]() As Boolean
+    <Browsable(True)> Public Overrides Property AllowDrop() As Boolean
         Get
             Return MyBase.AllowDrop
         End Get
@@ -91,7 +91,7 @@ Friend Class PictureBoxEx
             MyBase.AllowDrop = Value
         End Set
     End Property
-    <Browsable(True)> Public Overloads Property [TabIndex]() As Integer
+    <Browsable(True)> Public Overloads Property TabIndex() As Integer
         Get
             Return MyBase.TabIndex
         End Get

@@ -5,7 +5,7 @@
 Class c内置舰船
   Private Const ba As Integer = &H149580
   Private Const len As Integer = 44
-  Private [add] As Integer
+  Private add As Integer
 
   'Constructer
   Public Sub New(ByVal i As Integer)
@@ -30,7 +30,7 @@ Class c内置舰船
     Get
       ' &H401A00 is subtracted from the stored address to get the position used with mChar. Zero
       ' means the ship has no name.
-      Dim n As Integer = mBinary.ReadInt([add])
+      Dim n As Integer = mBinary.ReadInt(add)
       If n = 0 Then
         Return ""
       Else : n -= &H401A00
@@ -38,7 +38,7 @@ Class c内置舰船
       End If
     End Get
     Set(ByVal value As String)
-      Dim n As Integer = mBinary.ReadInt([add])
+      Dim n As Integer = mBinary.ReadInt(add)
       ' A ship without a name address gets none: the setter writes nothing. Otherwise the text is
       ' written over the existing name in place.
       If n <> 0 Then
@@ -50,22 +50,22 @@ Class c内置舰船
   End Property
   Public Property 舰长() As Integer
     Get
-      Return mBinary.ReadByte([add] + 4, 0)
+      Return mBinary.ReadByte(add + 4, 0)
     End Get
     Set(ByVal value As Integer)
       Dim b As Byte
       ' -1 is stored as &HEC and the getter returns the raw byte, so it reads back as 236. Other
       ' values must be 0 to 255 or CByte throws OverflowException.
       If value = -1 Then b = &HEC Else b = CByte(value)
-      mBinary.WriteByte([add] + 4, b)
+      mBinary.WriteByte(add + 4, b)
     End Set
   End Property
   Public Property 船体() As Byte
     Get
-      Return mBinary.ReadByte([add] + 5, 0)
+      Return mBinary.ReadByte(add + 5, 0)
     End Get
     Set(ByVal value As Byte)
-      mBinary.WriteByte([add] + 5, value)
+      mBinary.WriteByte(add + 5, value)
     End Set
   End Property
   ''' <summary>
@@ -73,10 +73,10 @@ Class c内置舰船
   ''' </summary>
   Public Property 装备() As UShort
     Get
-      Return mBinary.ReadUShort([add] + 6)
+      Return mBinary.ReadUShort(add + 6)
     End Get
     Set(ByVal value As UShort)
-      mBinary.WriteUShort([add] + 6, value)
+      mBinary.WriteUShort(add + 6, value)
     End Set
   End Property
   ''' <summary>
@@ -85,104 +85,104 @@ Class c内置舰船
   ''' </summary>
   Public Property 装备(ByVal n As Integer) As Boolean
     Get
-      Dim b As Byte = mBinary.ReadByte([add] + 6 + n \ 8, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 6 + n \ 8, 0)
       Return Bit(b, n Mod 8)
     End Get
     Set(ByVal f As Boolean)
       ' Read-modify-write keeps the other seven bits of the byte.
-      Dim b As Byte = mBinary.ReadByte([add] + 6 + n \ 8, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 6 + n \ 8, 0)
       b = BitSet(b, n Mod 8, f)
-      mBinary.WriteByte([add] + 6 + n \ 8, b)
+      mBinary.WriteByte(add + 6 + n \ 8, b)
     End Set
   End Property
   Public Property 首帆() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 0)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 0)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 0, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 尾帆() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 1)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 1)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 1, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 装甲Ⅰ() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 2)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 2)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 2, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 装甲Ⅱ() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 3)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 3)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 3, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 追加Ⅰ() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 4)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 4)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 4, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 追加Ⅱ() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 5)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 5)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 5, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 首炮() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 6)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 6)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 6, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 尾炮() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 6, 0), 7)
+      Return Bit(mBinary.ReadByte(add + 6, 0), 7)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 6, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 6, 0)
       n = BitSet(n, 7, f)
-      mBinary.WriteByte([add] + 6, n)
+      mBinary.WriteByte(add + 6, n)
     End Set
   End Property
   Public Property 撞角() As Boolean
     Get
-      Return Bit(mBinary.ReadByte([add] + 7, 0), 0)
+      Return Bit(mBinary.ReadByte(add + 7, 0), 0)
     End Get
     Set(ByVal f As Boolean)
-      Dim n As Byte = mBinary.ReadByte([add] + 7, 0)
+      Dim n As Byte = mBinary.ReadByte(add + 7, 0)
       n = BitSet(n, 0, f)
-      mBinary.WriteByte([add] + 7, n)
+      mBinary.WriteByte(add + 7, n)
     End Set
   End Property
   ''' <summary>
@@ -190,74 +190,74 @@ Class c内置舰船
   ''' </summary>
   Public Property 帆(ByVal n As Integer) As Byte
     Get
-      Return mBinary.ReadByte([add] + 8 + n, 0)
+      Return mBinary.ReadByte(add + 8 + n, 0)
     End Get
     Set(ByVal b As Byte)
-      mBinary.WriteByte([add] + 8 + n, b)
+      mBinary.WriteByte(add + 8 + n, b)
     End Set
   End Property
   Public Property 有帆(ByVal n As Integer) As Boolean
     Get
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       Return Bit(b, 0)
     End Get
     Set(ByVal f As Boolean)
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       b = BitSet(b, 0, f)
-      mBinary.WriteByte([add] + 8 + n, b)
+      mBinary.WriteByte(add + 8 + n, b)
     End Set
   End Property
   Public Property 四角帆(ByVal n As Integer) As Boolean
     Get
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       Return Bit(b, 1)
     End Get
     Set(ByVal f As Boolean)
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       b = BitSet(b, 1, f)
-      mBinary.WriteByte([add] + 8 + n, b)
+      mBinary.WriteByte(add + 8 + n, b)
     End Set
   End Property
   Public Property 上帆(ByVal n As Integer) As Boolean
     Get
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       Return Bit(b, 2)
     End Get
     Set(ByVal f As Boolean)
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       b = BitSet(b, 2, f)
-      mBinary.WriteByte([add] + 8 + n, b)
+      mBinary.WriteByte(add + 8 + n, b)
     End Set
   End Property
   Public Property 斜帆(ByVal n As Integer) As Boolean
     Get
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       Return Bit(b, 3)
     End Get
     Set(ByVal f As Boolean)
-      Dim b As Byte = mBinary.ReadByte([add] + 8 + n, 0)
+      Dim b As Byte = mBinary.ReadByte(add + 8 + n, 0)
       b = BitSet(b, 3, f)
-      mBinary.WriteByte([add] + 8 + n, b)
+      mBinary.WriteByte(add + 8 + n, b)
     End Set
   End Property
   Public Property 舱室(ByVal n As Integer) As Integer
     Get
-      Return mBinary.ReadByte([add] + 11 + n, 0)
+      Return mBinary.ReadByte(add + 11 + n, 0)
     End Get
     Set(ByVal i As Integer)
       Dim b As Byte
       ' -1 is stored as &H17, which the getter returns as 23.
       If i = -1 Then b = &H17 Else b = CByte(i)
 
-      mBinary.WriteByte([add] + 11 + n, b)
+      mBinary.WriteByte(add + 11 + n, b)
     End Set
   End Property
   Public Property 大炮() As Byte
     Get
-      Return mBinary.ReadByte([add] + 42, 0)
+      Return mBinary.ReadByte(add + 42, 0)
     End Get
     Set(ByVal b As Byte)
-      mBinary.WriteByte([add] + 42, b)
+      mBinary.WriteByte(add + 42, b)
     End Set
   End Property
 

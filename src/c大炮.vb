@@ -9,18 +9,18 @@ Class c大炮
   Private Const len1 As Integer = 8
   Private Const ba2 As Integer = &H67BC0
   Private Const len2 As Integer = 4
-  Friend [add0], [add1], [add2] As Integer
+  Friend add0, add1, add2 As Integer
 
   'Constructer
   Public Sub New(ByVal i As Integer)
-    [add0] = ba0 + len0 * i
+    add0 = ba0 + len0 * i
     Select Case i
       Case 0, 1 : add1 = 0
       ' Cannons 0 and 1, and any index above 5, keep add1 at 0, meaning no record. Cannon 3 gives
       ' &H2E49C + 3 * 8 = &H2E4B4.
-      Case 2 To 5 : [add1] = ba1 + len1 * i
+      Case 2 To 5 : add1 = ba1 + len1 * i
     End Select
-    [add2] = ba2 + len2 * i
+    add2 = ba2 + len2 * i
   End Sub
 
   'shared funtions
@@ -47,45 +47,45 @@ Class c大炮
   End Property
   Public Property 名称() As String
     Get
-      Return mChar.汉字([add0], 0)
+      Return mChar.汉字(add0, 0)
     End Get
     Set(ByVal value As String)
       ' The stats start at +15, so the encoded name has to fit in the first 15 bytes of the
       ' record.
       Dim b() As Byte = mChar.汉字编码(value, 14)
-      mBinary.WriteByteArray([add0], b)
+      mBinary.WriteByteArray(add0, b)
     End Set
   End Property
   Public Property 燃烧率() As Byte
     Get
-      Return mBinary.ReadByte([add0] + 15, 0)
+      Return mBinary.ReadByte(add0 + 15, 0)
     End Get
     Set(ByVal value As Byte)
-      mBinary.WriteByte([add0] + 15, value)
+      mBinary.WriteByte(add0 + 15, value)
     End Set
   End Property
   Public Property 杀伤力() As Byte
     Get
-      Return mBinary.ReadByte([add0] + 16, 0)
+      Return mBinary.ReadByte(add0 + 16, 0)
     End Get
     Set(ByVal value As Byte)
-      mBinary.WriteByte([add0] + 16, value)
+      mBinary.WriteByte(add0 + 16, value)
     End Set
   End Property
   Public Property 威力() As Byte
     Get
-      Return mBinary.ReadByte([add0] + 17, 0)
+      Return mBinary.ReadByte(add0 + 17, 0)
     End Get
     Set(ByVal value As Byte)
-      mBinary.WriteByte([add0] + 17, value)
+      mBinary.WriteByte(add0 + 17, value)
     End Set
   End Property
   Public Property 价格() As Byte
     Get
-      Return mBinary.ReadByte([add0] + 18, 0)
+      Return mBinary.ReadByte(add0 + 18, 0)
     End Get
     Set(ByVal value As Byte)
-      mBinary.WriteByte([add0] + 18, value)
+      mBinary.WriteByte(add0 + 18, value)
     End Set
   End Property
   Public Property 武装度要求() As Integer
@@ -105,10 +105,10 @@ Class c大炮
   End Property
   Public Property 射程Type() As Integer
     Get
-      Return mBinary.ReadInt([add2])
+      Return mBinary.ReadInt(add2)
     End Get
     Set(ByVal value As Integer)
-      mBinary.WriteInt([add2], value)
+      mBinary.WriteInt(add2, value)
     End Set
   End Property
 End Class

@@ -3,7 +3,7 @@ Class c技能名
 	Private Const len As Integer = 4
 	Dim add As Integer
 	Public Sub New(ByVal i As Integer)
-		add = ba + 4 * i
+		add = ba + len * i
 	End Sub
 	Public Shared Sub ReadAll()
 		For i As Integer = 0 To UBound(m海员.i技能名)

@@ -7,7 +7,7 @@ Class c炮台价格系数
 	Private Const len As Integer = 2
 	Dim add As Integer
 	Public Sub New(ByVal i As Integer)
-		add = ba + 2 * i
+		add = ba + len * i
 	End Sub
 	Public Shared Sub ReadAll()
 		' Fills every slot of m内置舰船.i炮台价格系数. addr and the instance properties index that array, so

@@ -12,9 +12,9 @@ Class c船体规格
 	Dim add1 As Integer
 	Dim add2 As Integer
 	Public Sub New(ByVal i As Integer)
-		add0 = ba0 + 4 * i
-		add1 = ba1 + 4 * i
-		add2 = ba2 + 4 * i
+		add0 = ba0 + len * i
+		add1 = ba1 + len * i
+		add2 = ba2 + len * i
 	End Sub
 	Public Shared Sub ReadAll()
 		For i As Integer = 0 To UBound(m标准船体.i船体规格)
