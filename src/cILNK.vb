@@ -1,7 +1,6 @@
 Imports System
 Imports System.IO
 Imports System.Runtime.InteropServices
-Imports ctypes = System.Runtime.InteropServices.marshal
 
 Class cILNK
 

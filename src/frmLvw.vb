@@ -390,19 +390,19 @@ Partial Friend Class frmLvw
                     Case "标准船体"
                         ' Addresses are shown in upper-case hex without a prefix, so 255 shows as
                         ' FF.
-                        .Text = i标准船体(selectedItem).addr0(selectedItem).ToString("X")
+                        .Text = c标准船体.addr0(selectedItem).ToString("X")
                     Case "内置舰船"
-                        .Text = i内置舰船(selectedItem).addr(selectedItem).ToString("X")
+                        .Text = c内置舰船.addr(selectedItem).ToString("X")
                     Case "大炮"
-                        .Text = i大炮(selectedItem).addr0(selectedItem).ToString("X")
+                        .Text = c大炮.addr0(selectedItem).ToString("X")
                     Case "船舱"
-                        .Text = i船舱(selectedItem).addr(selectedItem).ToString("X")
+                        .Text = c船舱.addr(selectedItem).ToString("X")
                     Case "船体规格"
                         ' A hull class spans three addresses, shown comma-separated in addr0,
                         ' addr1, addr2 order.
-                        .Text = i船体规格(selectedItem).addr0(selectedItem).ToString("X") & "," & i船体规格(selectedItem).addr1(selectedItem).ToString("X") & "," & i船体规格(selectedItem).addr2(selectedItem).ToString("X")
+                        .Text = c船体规格.addr0(selectedItem).ToString("X") & "," & c船体规格.addr1(selectedItem).ToString("X") & "," & c船体规格.addr2(selectedItem).ToString("X")
                     Case "炮台价格系数"
-                        .Text = i炮台价格系数(selectedItem).addr(selectedItem).ToString("X")
+                        .Text = c炮台价格系数.addr(selectedItem).ToString("X")
                 End Select
             End With
         End If

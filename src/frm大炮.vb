@@ -17,9 +17,9 @@ Partial Friend Class frm大炮
         With Me.cbo
             .Items.Clear()
 
-            Dim i As Integer, f() As Integer = i扩展.射程Type
-            For i = 0 To UBound(f)
-                .Items.Add(i & "-" & i扩展.射程(f(i)))
+            Dim i As Integer, 射程Type() As Integer = i扩展.射程Type
+            For i = 0 To UBound(射程Type)
+                .Items.Add(i & "-" & i扩展.射程(射程Type(i)))
             Next
 
             .Value = -1
@@ -36,10 +36,10 @@ Partial Friend Class frm大炮
             Me.txt.Text = .名称
             Me.num武装度要求.Value = .武装度要求
             Me.num价格.Value = .价格 * 20
-            Dim i() As Integer = i扩展.射程Type
+            Dim 射程Type() As Integer = i扩展.射程Type
             ' The combo index is the position of the type code in 射程Type, or -1 if the code is
             ' absent.
-            Me.cbo.Value = Array.IndexOf(Of Integer)(i, .射程Type)
+            Me.cbo.Value = Array.IndexOf(射程Type, .射程Type)
             Me.num威力.Value = .威力
             Me.num杀伤力.Value = .杀伤力
             Me.num燃烧率.Value = .燃烧率
@@ -142,10 +142,10 @@ Partial Friend Class frm大炮
             With m大炮.i大炮(i)
 
                 If sender Is cbo Then
-                    Dim b() As Integer = i扩展.射程Type
+                    Dim 射程Type() As Integer = i扩展.射程Type
                     ' Maps the combo index back to a type code, so the items must match the order
                     ' of 射程Type.
-                    .射程Type = b(cbo.Value)
+                    .射程Type = 射程Type(cbo.Value)
                     item.SubItems(4).Text = m大炮.射程(.射程Type)
                 End If
 

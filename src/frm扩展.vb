@@ -31,9 +31,8 @@ Friend Class frm扩展
             Dim 射程Type() As Integer = myModule.i扩展.射程Type
             ' The extended set has six range types. Any other length leaves the box unchecked.
             Me.chk扩展射程类型.Checked = 射程Type.Length = 6
-            Dim i As Integer = 0
             Dim num As NumericUpDownEx
-            Do
+            For i As Integer = 0 To 5
                 ' The control is found by name, so the six controls must stay named num射程0 to
                 ' num射程5.
                 num = TryCast(Me.grp大炮射程.Controls("num射程" & i), NumericUpDownEx)
@@ -44,10 +43,9 @@ Friend Class frm扩展
                     num.Enabled = False
                     num.Value = 0
                 End If
-                i += 1
-            Loop Until i > 5
+            Next
             ' When unsupported, the box shows the control's minimum of 100.
-            If .支持自定义粮舱容量 = True Then
+            If .支持自定义粮舱容量 Then
                 Me.chk自定义容量.Checked = True
                 Me.num自定义容量.Enabled = True
                 Me.num自定义容量.Value = .自定义粮舱容量
@@ -94,7 +92,7 @@ Friend Class frm扩展
                     Next
                 End If
                 ' The hull form is refreshed whether the box was checked or cleared.
-                My.Forms.frm标准船体.InitializeControl2()
+                My.Forms.frm标准船体.Set内景图Visible()
             ElseIf sender Is Me.chk巨型船体可改造尾帆 Then
                 .巨型船体可改造尾帆 = sender.Checked
             ElseIf sender Is Me.chk巨型船体可改造炮台 Then
@@ -106,7 +104,7 @@ Friend Class frm扩展
                 Dim i As Integer
                 ' This records each cannon's position in the current type list before the list is
                 ' replaced, so cannons can be moved to the same position in the new list.
-                Dim p As Integer() = New Integer(5) {}
+                Dim p(5) As Integer
                 For i = 0 To UBound(m大炮.i大炮)
                     p(i) = Array.IndexOf(射程Type, m大炮.i大炮(i).射程Type)
                 Next
@@ -162,7 +160,7 @@ Friend Class frm扩展
     Private Sub num_ValueChanged(ByVal sender As NumericUpDownEx, ByVal e As System.EventArgs) Handles num水兵室上限.ValueChanged, num炮台上限.ValueChanged, num射程5.ValueChanged, num射程4.ValueChanged, num射程3.ValueChanged, num射程2.ValueChanged, num射程1.ValueChanged, num射程0.ValueChanged, num自定义容量.ValueChanged
         ' Same guard as the check boxes. Values assigned from code, such as the resets to 100 or
         ' 0, are never written back because the checkbox holds focus then.
-        If myModule.exe Is Nothing OrElse Not CType(sender, NumericUpDown).Focused Then
+        If myModule.exe Is Nothing OrElse Not sender.Focused Then
             Return
         End If
         With myModule.i扩展

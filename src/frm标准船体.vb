@@ -38,10 +38,10 @@ Friend Class frm标准船体
                 .Items.Add("#" & CStr(i))
             Next i
         End With
-        InitializeControl2()
+        Set内景图Visible()
     End Sub
 
-    Public Sub InitializeControl2()
+    Public Sub Set内景图Visible()
         ' Call this again after the 自定义内景图 setting changes so the picker's visibility follows it.
         cbo内景图.Visible = i扩展.自定义内景图
     End Sub

@@ -236,47 +236,44 @@ Friend Class ItemPicker
         End Set
     End Property
     Protected Overrides Sub OnDrawItem(ByVal e As System.Windows.Forms.DrawListViewItemEventArgs)
-        With MyBase.View
-            ' For the View enum, GetHashCode gives its underlying value, so only tile view is
-            ' drawn. Other views draw nothing here.
-            Select Case .GetHashCode
-                Case View.Tile
-                    ' The gradient shows only while the left button is held over the focused tile.
-                    ' The Refresh in OnMouseDown makes it appear at once.
-                    If e.State And ListViewItemStates.Focused Then
-                        If e.Item.Bounds.Contains(PointToClient(MousePosition)) AndAlso MouseButtons = Windows.Forms.MouseButtons.Left Then
-                            Dim lBrush As New Drawing2D.LinearGradientBrush(e.Bounds, Color.Yellow, Color.Red, Drawing2D.LinearGradientMode.BackwardDiagonal)
-                            e.Graphics.FillRectangle(lBrush, e.Bounds)
-                            lBrush.Dispose()
-                        End If
-                        e.DrawFocusRectangle()
+        ' Only tile view is drawn. Other views draw nothing here.
+        Select Case MyBase.View
+            Case View.Tile
+                ' The gradient shows only while the left button is held over the focused tile.
+                ' The Refresh in OnMouseDown makes it appear at once.
+                If e.State And ListViewItemStates.Focused Then
+                    If e.Item.Bounds.Contains(PointToClient(MousePosition)) AndAlso MouseButtons = Windows.Forms.MouseButtons.Left Then
+                        Dim lBrush As New Drawing2D.LinearGradientBrush(e.Bounds, Color.Yellow, Color.Red, Drawing2D.LinearGradientMode.BackwardDiagonal)
+                        e.Graphics.FillRectangle(lBrush, e.Bounds)
+                        lBrush.Dispose()
                     End If
-                    Dim imgItem As ImageItem = ImageItems(e.ItemIndex)
-                    Dim img As Image = imgItem.Image
-                    Dim imgRect As New Rectangle(e.Bounds.X + 1, e.Bounds.Y + 1, _ImageHeight, _ImageHeight)
-                    If img Is Nothing Then
-                        Dim gpen As Pen
-                        If MyBase.Enabled Then
-                            gpen = New Pen(SystemColors.Highlight)
-                        Else
-                            gpen = New Pen(SystemColors.Control)
-                        End If
-                        e.Graphics.DrawRectangle(gpen, e.Bounds.X + 1, e.Bounds.Y + 1, _ImageHeight - 1, _ImageHeight - 1)
-                        gpen.Dispose()
+                    e.DrawFocusRectangle()
+                End If
+                Dim imgItem As ImageItem = ImageItems(e.ItemIndex)
+                Dim img As Image = imgItem.Image
+                Dim imgRect As New Rectangle(e.Bounds.X + 1, e.Bounds.Y + 1, _ImageHeight, _ImageHeight)
+                If img Is Nothing Then
+                    Dim gpen As Pen
+                    If MyBase.Enabled Then
+                        gpen = New Pen(SystemColors.Highlight)
                     Else
-                        If MyBase.Enabled Then
-                            e.Graphics.DrawImage(img, imgRect)
-                        Else
-                            e.Graphics.DrawImage(img, imgRect, 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, GrayScale)
-                        End If
+                        gpen = New Pen(SystemColors.Control)
                     End If
-                    Dim newRect As New Rectangle(e.Bounds.X + _ImageHeight + 2, e.Bounds.Y + 1, e.Bounds.Width - _ImageHeight + 2, _ImageHeight)
-                    Using stringFormat As New StringFormat(), brush As New SolidBrush(MyBase.ForeColor)
-                        stringFormat.LineAlignment = StringAlignment.Center
-                        e.Graphics.DrawString(imgItem.Text, MyBase.Font, brush, newRect, stringFormat)
-                    End Using
-            End Select
-        End With
+                    e.Graphics.DrawRectangle(gpen, e.Bounds.X + 1, e.Bounds.Y + 1, _ImageHeight - 1, _ImageHeight - 1)
+                    gpen.Dispose()
+                Else
+                    If MyBase.Enabled Then
+                        e.Graphics.DrawImage(img, imgRect)
+                    Else
+                        e.Graphics.DrawImage(img, imgRect, 0, 0, img.Width, img.Height, GraphicsUnit.Pixel, GrayScale)
+                    End If
+                End If
+                Dim newRect As New Rectangle(e.Bounds.X + _ImageHeight + 2, e.Bounds.Y + 1, e.Bounds.Width - _ImageHeight + 2, _ImageHeight)
+                Using stringFormat As New StringFormat(), brush As New SolidBrush(MyBase.ForeColor)
+                    stringFormat.LineAlignment = StringAlignment.Center
+                    e.Graphics.DrawString(imgItem.Text, MyBase.Font, brush, newRect, stringFormat)
+                End Using
+        End Select
     End Sub
     Protected Overrides Sub OnItemSelectionChanged(ByVal e As System.Windows.Forms.ListViewItemSelectionChangedEventArgs)
         MyBase.OnItemSelectionChanged(e)

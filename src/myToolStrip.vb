@@ -8,7 +8,7 @@ Public Class myToolStrip
             ' Index counts all items, not only buttons; -1 when none is checked.
             Dim idx As Integer = -1
             For Each itm As ToolStripItem In Me.Items
-                If GetType(ToolStripButton).IsInstanceOfType(itm) Then
+                If TypeOf itm Is ToolStripButton Then
                     Dim btn As ToolStripButton = TryCast(itm, ToolStripButton)
                     If btn.Checked Then
                         idx = Me.Items.IndexOf(btn)
@@ -20,7 +20,7 @@ Public Class myToolStrip
         End Get
         Set(ByVal value As Integer)
             For Each itm As ToolStripItem In Me.Items
-                If GetType(ToolStripButton).IsInstanceOfType(itm) Then
+                If TypeOf itm Is ToolStripButton Then
                     Dim btn As ToolStripButton = TryCast(itm, ToolStripButton)
                     ' A value out of range or naming a non-button item unchecks every button.
                     btn.Checked = Me.Items.IndexOf(btn) = value
