@@ -354,11 +354,11 @@ Friend Class ListViewEx
         End Sub
 
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements System.Collections.IComparer.Compare
-            Dim xX As ListViewItem = TryCast(x, ListViewItem)
-            Dim yY As ListViewItem = TryCast(y, ListViewItem)
+            Dim xItem As ListViewItem = TryCast(x, ListViewItem)
+            Dim yItem As ListViewItem = TryCast(y, ListViewItem)
             Dim xNum, yNum, n As Integer
-            xNum = CType(xX.Name, Integer)
-            yNum = CType(yY.Name, Integer)
+            xNum = CType(xItem.Name, Integer)
+            yNum = CType(yItem.Name, Integer)
             ' Rows of any other list compare as equal, so their order does not change.
             If lvw Is frmLvw.lvw Then
                 ' With no order set, rows go back to ascending Name order, which is the order they
@@ -377,15 +377,15 @@ Friend Class ListViewEx
                                 Case 0
                                     n = xNum.CompareTo(yNum)
                                 Case 1
-                                    n = xX.SubItems(col).Text.CompareTo(yY.SubItems(col).Text)
+                                    n = xItem.SubItems(col).Text.CompareTo(yItem.SubItems(col).Text)
                                 Case 2
                                     n = E1.规格.CompareTo(E2.规格)
                                 Case 3 To 5
-                                    n = CInt(xX.SubItems(col).Text).CompareTo(CInt(yY.SubItems(col).Text))
+                                    n = CInt(xItem.SubItems(col).Text).CompareTo(CInt(yItem.SubItems(col).Text))
                                 Case 6 To 12
                                     ' A "×" ranks 0 and any other text ranks 1, so rows marked "×"
                                     ' come first in ascending order.
-                                    n = If(xX.SubItems(col).Text = "×", 0, 1).CompareTo(If(yY.SubItems(col).Text = "×", 0, 1))
+                                    n = If(xItem.SubItems(col).Text = "×", 0, 1).CompareTo(If(yItem.SubItems(col).Text = "×", 0, 1))
                                 Case Else
                             End Select
                         Case "内置舰船"
@@ -396,30 +396,30 @@ Friend Class ListViewEx
                                 Case 0
                                     n = xNum.CompareTo(yNum)
                                 Case 1
-                                    n = xX.SubItems(col).Text.CompareTo(yY.SubItems(col).Text)
+                                    n = xItem.SubItems(col).Text.CompareTo(yItem.SubItems(col).Text)
                                 Case 2
                                     n = E1.船体.CompareTo(E2.船体)
                                 Case 3
                                     n = E1.舰长.CompareTo(E2.舰长)
                                 Case 4 To 8, 20
-                                    n = CInt(xX.SubItems(col).Text).CompareTo(CInt(yY.SubItems(col).Text))
+                                    n = CInt(xItem.SubItems(col).Text).CompareTo(CInt(yItem.SubItems(col).Text))
                                 Case 9
-                                    Dim xs() As String = xX.SubItems(col).Text.Split("/"c)
+                                    Dim xs() As String = xItem.SubItems(col).Text.Split("/"c)
                                     ' "a/b" becomes b * 65536 + a, so rows sort by the second
                                     ' number and then by the first. For example, "3/2" gives
                                     ' 131075. The key fits in an Integer only while the second
                                     ' number is below 32768.
                                     Dim xint As Integer = CInt(xs(1) * 65536 + xs(0))
-                                    Dim ys() As String = yY.SubItems(col).Text.Split("/"c)
+                                    Dim ys() As String = yItem.SubItems(col).Text.Split("/"c)
                                     Dim yint As Integer = CInt(ys(1) * 65536 + ys(0))
                                     n = xint.CompareTo(yint)
 
                                 Case 10
-                                    Dim xc() As String = xX.SubItems(col).Text.Split("x"c)
+                                    Dim xc() As String = xItem.SubItems(col).Text.Split("x"c)
                                     ' Sorts by E1.大炮 first and then by the number after "x". For
                                     ' example, 大炮 = 3 with text ending "x12" gives 196620.
                                     Dim xint As Integer = E1.大炮 * 65536 + CInt(xc(1))
-                                    Dim yc() As String = yY.SubItems(col).Text.Split("x"c)
+                                    Dim yc() As String = yItem.SubItems(col).Text.Split("x"c)
                                     Dim yint As Integer = E2.大炮 * 65536 + CInt(yc(1))
                                     n = xint.CompareTo(yint)
                                 Case 11 To 13
@@ -444,12 +444,12 @@ Friend Class ListViewEx
                                     End If
                                     n = xNum.CompareTo(yNum)
                                 Case 14 To 18, 21 To 28
-                                    n = If(xX.SubItems(col).Text = "×", 0, 1).CompareTo(If(yY.SubItems(col).Text = "×", 0, 1))
+                                    n = If(xItem.SubItems(col).Text = "×", 0, 1).CompareTo(If(yItem.SubItems(col).Text = "×", 0, 1))
                                 Case 19
-                                    Dim sttr() As String = {"×", "○", "◎"}
+                                    Dim marks() As String = {"×", "○", "◎"}
                                     ' The order is "×" < "○" < "◎". Any other text gets -1 and
                                     ' sorts before all three.
-                                    n = Array.IndexOf(sttr, xX.SubItems(col).Text).CompareTo(Array.IndexOf(sttr, yY.SubItems(col).Text))
+                                    n = Array.IndexOf(marks, xItem.SubItems(col).Text).CompareTo(Array.IndexOf(marks, yItem.SubItems(col).Text))
                                 Case Else
 
                             End Select
@@ -461,9 +461,9 @@ Friend Class ListViewEx
                                 Case 0
                                     n = xNum.CompareTo(yNum)
                                 Case 1
-                                    n = xX.SubItems(col).Text.CompareTo(yY.SubItems(col).Text)
+                                    n = xItem.SubItems(col).Text.CompareTo(yItem.SubItems(col).Text)
                                 Case 2 To lvw.Columns.Count - 2
-                                    n = CInt(xX.SubItems(col).Text).CompareTo(CInt(yY.SubItems(col).Text))
+                                    n = CInt(xItem.SubItems(col).Text).CompareTo(CInt(yItem.SubItems(col).Text))
                             End Select
                         Case "船舱"
                             Dim E1, E2 As c船舱
@@ -473,21 +473,21 @@ Friend Class ListViewEx
                                 Case 0
                                     n = xNum.CompareTo(yNum)
                                 Case 1
-                                    n = xX.SubItems(col).Text.CompareTo(yY.SubItems(col).Text)
+                                    n = xItem.SubItems(col).Text.CompareTo(yItem.SubItems(col).Text)
                                 Case 2
                                     n = CInt(对应职务(xNum)).CompareTo(CInt(对应职务(yNum)))
                                 Case 3
-                                    n = If(xX.SubItems(col).Text = "×", 0, 1).CompareTo(If(yY.SubItems(col).Text = "×", 0, 1))
+                                    n = If(xItem.SubItems(col).Text = "×", 0, 1).CompareTo(If(yItem.SubItems(col).Text = "×", 0, 1))
                                 Case 4
                                     n = E1.对应技能.CompareTo(E2.对应技能)
                                 Case 5
-                                    Dim xee As String = xX.SubItems(col).Text
+                                    Dim xText As String = xItem.SubItems(col).Text
                                     ' An empty cell counts as 0, so that CInt does not throw on
                                     ' it.
-                                    Dim xbb As Integer = If(xee.Length = 0, 0, CInt(xee))
-                                    Dim yee As String = yY.SubItems(col).Text
-                                    Dim ybb As Integer = If(yee.Length = 0, 0, CInt(yee))
-                                    n = xbb.CompareTo(ybb)
+                                    Dim xValue As Integer = If(xText.Length = 0, 0, CInt(xText))
+                                    Dim yText As String = yItem.SubItems(col).Text
+                                    Dim yValue As Integer = If(yText.Length = 0, 0, CInt(yText))
+                                    n = xValue.CompareTo(yValue)
                                 Case Else
 
                             End Select
@@ -499,9 +499,9 @@ Friend Class ListViewEx
                                 Case 0
                                     n = xNum.CompareTo(yNum)
                                 Case 1
-                                    n = xX.SubItems(col).Text.CompareTo(yY.SubItems(col).Text)
+                                    n = xItem.SubItems(col).Text.CompareTo(yItem.SubItems(col).Text)
                                 Case 2 To 4
-                                    n = CInt(xX.SubItems(col).Text).CompareTo(CInt(yY.SubItems(col).Text))
+                                    n = CInt(xItem.SubItems(col).Text).CompareTo(CInt(yItem.SubItems(col).Text))
                                 Case Else
                             End Select
                         Case "炮台价格系数"
@@ -512,7 +512,7 @@ Friend Class ListViewEx
                                 Case 0
                                     n = xNum.CompareTo(yNum)
                                 Case 1
-                                    n = CInt(xX.SubItems(col).Text).CompareTo(CInt(yY.SubItems(col).Text))
+                                    n = CInt(xItem.SubItems(col).Text).CompareTo(CInt(yItem.SubItems(col).Text))
                                 Case Else
                             End Select
                     End Select

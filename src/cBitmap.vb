@@ -1,8 +1,6 @@
 Imports System.Drawing
 Imports System.Drawing.Imaging
-Imports System.Drawing.Color
 Imports System.IO
-Imports System.Runtime.InteropServices.Marshal
 
 Class cBitmap
 
@@ -14,8 +12,8 @@ Class cBitmap
 
         Select Case i
             Case 0 To 33
-                Dim png() As Byte = mBitmap.PbToBmp(StlShip, i)
-                Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+                Dim data() As Byte = mBitmap.PbToBmp(StlShip, i)
+                Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
                 Return res
 
@@ -25,8 +23,8 @@ Class cBitmap
                         ' This inner range keeps 34 to 38 from reading past the end of an archive
                         ' that has fewer entries.
                         Case 0 To StlShip.itemcount - 1
-                            Dim png() As Byte = mBitmap.PbToBmp(StlShip, i)
-                            Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+                            Dim data() As Byte = mBitmap.PbToBmp(StlShip, i)
+                            Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
                             Return res
                     End Select
@@ -45,8 +43,8 @@ Class cBitmap
         Select Case i
             ' The upper bound comes from the m大炮.i大炮 array, not from the archive's entry count.
             Case 0 To UBound(m大炮.i大炮)
-                Dim png() As Byte = mBitmap.PbToBmp(Gun.item(i, True), Nothing)
-                Dim bmp As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+                Dim data() As Byte = mBitmap.PbToBmp(Gun.item(i, True), Nothing)
+                Dim bmp As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
                 Return bmp
 
@@ -74,8 +72,8 @@ Class cBitmap
             Case 3
                 s = 32
         End Select
-        Dim png() As Byte = DeckScrn.item(s, True)
-        Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+        Dim data() As Byte = DeckScrn.item(s, True)
+        Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
         Return res
     End Function
@@ -106,8 +104,8 @@ Class cBitmap
             Case 8
                 s = 27
         End Select
-        Dim png() As Byte = DeckScrn.item(s, True)
-        Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+        Dim data() As Byte = DeckScrn.item(s, True)
+        Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
         Return res
     End Function
@@ -116,8 +114,8 @@ Class cBitmap
     Public Shared Function 内景图(ByVal i As Integer) As Bitmap
         Select Case i
             Case 0 To DeckShip.itemcount - 1
-                Dim png() As Byte = DeckShip.item(i)
-                Using b As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+                Dim data() As Byte = DeckShip.item(i)
+                Using b As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
                     ' Crops a 536 by 360 area starting at (16, 48), so the source must reach at least
                     ' x 552 and y 408, or Clone throws. The full source is released once cropped.
@@ -143,8 +141,8 @@ Class cBitmap
                     Case 21, 22
                         s = 28
                 End Select
-                Dim png() As Byte = DeckScrn.item(s, True)
-                Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(png))
+                Dim data() As Byte = DeckScrn.item(s, True)
+                Dim res As Bitmap = Bitmap.FromStream(New MemoryStream(data))
 
                 Return res
 
