@@ -30,37 +30,37 @@ Friend Module m内置舰船
         Select Case type
             Case 0 To UBound(i标准船体)
                 Dim i As Integer
-                Dim ii As Integer
-                Dim iii As Integer
-                Dim iv As Integer
-                iii = i标准船体(type).成本
+                Dim 大炮价格 As Integer
+                Dim sum As Integer
+                Dim 上斜帆 As Integer
+                sum = i标准船体(type).成本
                 ' CInt rounds halves to even, so cost 1001 gives 500 but 1003 gives 502.
-                iii = CInt(iii / 2)
-                iv = 0
-                If Bit(s0, 2) Then iv += 1
-                If Bit(s0, 3) Then iv += 1
-                If Bit(s1, 2) Then iv += 1
-                If Bit(s1, 3) Then iv += 1
-                If Bit(s2, 2) Then iv += 1
-                If Bit(s2, 3) Then iv += 1
+                sum = CInt(sum / 2)
+                上斜帆 = 0
+                If Bit(s0, 2) Then 上斜帆 += 1
+                If Bit(s0, 3) Then 上斜帆 += 1
+                If Bit(s1, 2) Then 上斜帆 += 1
+                If Bit(s1, 3) Then 上斜帆 += 1
+                If Bit(s2, 2) Then 上斜帆 += 1
+                If Bit(s2, 3) Then 上斜帆 += 1
                 ' Worked example: cost 1000 becomes 500, and two set sail bits make it 700.
-                iii += iv * 100
+                sum += 上斜帆 * 100
                 ' Bits 0 to 8 of e follow the order of s装备, and each set bit adds that slot's
                 ' price.
                 For i = 0 To 8
                     If Bit(e, i) Then
-                        iii += 装备价格(i)
+                        sum += 装备价格(i)
                     End If
                 Next i
                 ' cannon and c8 are not range-checked here. Example: price 30 × coefficient 2 × 10
                 ' = 600, so 700 + 600 = 1300, doubled to 2600. The doubling makes every total
                 ' even.
-                ii = i大炮(cannon).价格
-                ii *= i炮台价格系数(c8).价格系数
-                ii *= 10
-                iii = iii + ii
-                iii *= 2
-                总价 = iii
+                大炮价格 = i大炮(cannon).价格
+                大炮价格 *= i炮台价格系数(c8).价格系数
+                大炮价格 *= 10
+                sum = sum + 大炮价格
+                sum *= 2
+                总价 = sum
         End Select
     End Function
     Public Function 装备价格(ByVal i As Integer) As Integer
@@ -133,11 +133,7 @@ Friend Module m内置舰船
         End Select
     End Function
     Public Function 帆(ByVal s As Byte) As String
-        Dim b0 As Boolean = Bit(s, 0)
-        Dim b1 As Boolean = Bit(s, 1)
-        Dim b2 As Boolean = Bit(s, 2)
-        Dim b3 As Boolean = Bit(s, 3)
-        Return 帆(b0, b1, b2, b3)
+        Return 帆(Bit(s, 0), Bit(s, 1), Bit(s, 2), Bit(s, 3))
     End Function
     ''' <summary>
     ''' a (bit 0) must be set or the result is empty. b picks the square or the triangle mark, and c

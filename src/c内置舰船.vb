@@ -7,14 +7,14 @@ Class c内置舰船
   Private Const len As Integer = 44
   Private add As Integer
 
-  'Constructer
+  'Constructor
   Public Sub New(ByVal i As Integer)
     ' Ship 2 starts at &H149580 + 2 * 44 = &H1495D8. Layout: +0 name address, +4 captain, +5 hull,
     ' +6 and +7 equipment bits, sails from +8, cabins from +11, cannon at +42.
     add = ba + len * i
   End Sub
 
-  'shared funtions
+  'shared functions
   Shared Sub ReadAll()
     For i = 0 To UBound(m内置舰船.i内置舰船)
       m内置舰船.i内置舰船(i) = New c内置舰船(i)

@@ -11,7 +11,7 @@ Class c大炮
   Private Const len2 As Integer = 4
   Friend add0, add1, add2 As Integer
 
-  'Constructer
+  'Constructor
   Public Sub New(ByVal i As Integer)
     add0 = ba0 + len0 * i
     Select Case i
@@ -23,7 +23,7 @@ Class c大炮
     add2 = ba2 + len2 * i
   End Sub
 
-  'shared funtions
+  'shared functions
   Shared Sub ReadAll()
     For i = 0 To UBound(m大炮.i大炮)
       m大炮.i大炮(i) = New c大炮(i)

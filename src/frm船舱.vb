@@ -61,8 +61,8 @@ Friend Class frm船舱
                         lvi.SubItems(1).Text = .名称
                         ' Keeps the picker tile label in the same "index-name" form it is built
                         ' with.
-                        Dim ip As ItemPicker.ImageItem = frm内置舰船.ip(n)
-                        ip.Text = n & "-" & .名称
+                        Dim ii As ItemPicker.ImageItem = frm内置舰船.ip(n)
+                        ii.Text = n & "-" & .名称
                     End If
                 End With
             Next
